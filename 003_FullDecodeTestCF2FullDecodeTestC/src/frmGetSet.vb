@@ -36,6 +36,7 @@ Public Class frmGetSet
     Bool = &H2
     Num = &H4
     Combo = &H8
+    lst = Text Or Num
   End Enum
 
 

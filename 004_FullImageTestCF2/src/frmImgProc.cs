@@ -5,6 +5,7 @@ using System.Runtime.InteropServices;
 using System.IO;
 using Honeywell.DataCollection.Imaging;
 using Honeywell.DataCollection.WinCE.Imaging;
+using ColorDepth = Honeywell.DataCollection.Imaging.ColorDepth;
 
 namespace FullImageTest_CF2
 {
@@ -1090,6 +1091,7 @@ namespace FullImageTest_CF2
             // mnuFileOpen
             // 
             this.mnuFileOpen.Text = "Open";
+            this.mnuFileOpen.Click += new System.EventHandler(this.mnuFileOpen_Click);
             // 
             // mnuFileSave
             // 
