@@ -323,9 +323,13 @@ namespace Honeywell.DataCollection.WinCE.Imaging
 
         public void FlipImage(FlipMode mode)
         {
-            Bitmap flipped = new Bitmap(Current);
-            flipped.RotateFlip(mode == FlipMode.VERTICAL ? RotateFlipType.RotateNoneFlipY : RotateFlipType.RotateNoneFlipX);
-            Show(flipped);
+            int width, height;
+            int[] pixels = Pixels(out width, out height);
+            int[] flipped = new int[pixels.Length];
+            for (int y = 0; y < height; y++)
+                for (int x = 0; x < width; x++)
+                    flipped[y * width + x] = mode == FlipMode.VERTICAL ? pixels[(height - 1 - y) * width + x] : pixels[y * width + width - 1 - x];
+            Show(FromPixels(flipped, width, height));
         }
 
         public void OverlayWithBuffer(string text, ImgAlignment alignment, int size, RasterOp op)

@@ -60,8 +60,9 @@ Public Class Form1
             imageControl1.Connect()
         Catch ex As ImageException
             MessageBox.Show(ex.Message, "Connect failed", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
-            ' The form cannot run without the imager.
-            Me.Close()
+            ' The form cannot run without the imager. It closes once Load is over: a form closed
+            ' inside its Load fails as its window is set up.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         End Try
     End Sub
 

@@ -325,13 +325,14 @@ namespace FullImageTest_CF2
             try
             {
                 // If Connect throws, the form closes, and the Closing handler still runs
-                // Disconnect.
+                // Disconnect. The close waits until Load is over: a form closed inside its
+                // Load fails as its window is set up.
                 ctlImage.Connect();
             }
             catch (ImageException ex)
             {
                 MessageBox.Show(ex.Message, "Connect failed", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1);
-                Close();
+                BeginInvoke(new MethodInvoker(Close));
             }
         }
 

@@ -49,12 +49,22 @@ namespace CSharpTests
         public static void Answer(params Action<Form>[] answers)
         {
             Queue<Action<Form>> waiting = new Queue<Action<Form>>(answers);
+            HashSet<Form> answered = new HashSet<Form>();
             System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer { Interval = 20 };
             timer.Tick += delegate
             {
-                Form shown = Application.OpenForms.Cast<Form>().LastOrDefault(f => f.Modal && f.Visible && f.DialogResult == DialogResult.None);
+                Form shown = Application.OpenForms.Cast<Form>().LastOrDefault(f => f.Modal && f.Visible && !answered.Contains(f));
                 if (shown == null)
                     return;
+                // A dialog shown again is answered again once it has been hidden.
+                answered.Add(shown);
+                EventHandler hidden = null;
+                hidden = delegate
+                {
+                    answered.Remove(shown);
+                    shown.VisibleChanged -= hidden;
+                };
+                shown.VisibleChanged += hidden;
                 Action<Form> answer = waiting.Dequeue();
                 if (waiting.Count == 0)
                     timer.Dispose();
