@@ -186,6 +186,8 @@ Partial Public Class Form1
             getSet.txtValue.Text = ""
             getSet.tbValue.Value = 0
         End If
+        ' The last button's result is dropped, so that closing the dialog gives Cancel.
+        getSet.DialogResult = System.Windows.Forms.DialogResult.None
         getSet.ShowDialog()
 
         Select Case getSet.DialogResult
