@@ -70,10 +70,10 @@ Public Class frmGetSet
   '
   '      Calls X/Y/Z: Nothing
   '      Desc:        Brings this dialog up to date with whatever frame we want to
-  '                   get or set values for.
+  '                   get or set values for, each time it is shown.
   '   ***************************************************
   '
-  Private Sub frmGetSet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+  Private Sub frmGetSet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.VisibleChanged
 
     'the default is to set buttons as unavailable
     btnGet.Enabled = False

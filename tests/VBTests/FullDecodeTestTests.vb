@@ -87,17 +87,22 @@ Public Class FullDecodeTestTests
                         Decoder(form).GetLastDecodeTime().ToString(), Decoder(form).GetEngineType(),
                         Decoder(form).GetErrorMessage(Result.NoDecode), Decoder(form).GetMaxMessageChars().ToString()}
                     For i As Integer = 0 To items.Length - 1
-                        Dim shown As String = Nothing
+                        Dim shown As String = Nothing, numberShown As Boolean, canSet As Boolean = True
                         Answer(Sub(dialog)
                                    CType(dialog, frmGetSet).tbValue.Value = CInt(Result.NoDecode)
                                    CType(dialog, frmGetSet).btnGet.PerformClick()
                                End Sub,
                                Sub(dialog)
                                    shown = CType(dialog, frmGetSet).txtValue.Text
+                                   numberShown = CType(dialog, frmGetSet).tbValue.Visible
+                                   canSet = CType(dialog, frmGetSet).btnSet.Enabled
                                    dialog.Close()
                                End Sub)
                         Click(form, items(i))
                         Assert.Equal(expected(i), shown)
+                        ' Only Error Msg reads a number, the result code.
+                        Assert.Equal(items(i) = "menuItem10", numberShown)
+                        Assert.False(canSet)
                     Next
                 End Sub)
     End Sub
@@ -259,7 +264,7 @@ Public Class FullDecodeTestTests
                                results.Add(dialog.DialogResult)
                            End Sub,
                            Sub(dialog) dialog.Close())
-                    Click(form, "menuItem4")
+                    Click(form, "menuItem6")
                     Assert.Equal("", cleared)
                     Assert.Equal(0D, clearedValue)
                     Assert.Equal({DialogResult.No, DialogResult.Yes}, results.ToArray())
