@@ -187,10 +187,15 @@ namespace Honeywell.DataCollection.WinCE.Imaging
             Show(FromPixels(pixels, width, height));
         }
 
+        /// <summary>Fills the image with the colour; with no image, the control shows the colour.</summary>
         public void ClearImage(Color color)
         {
-            Size size = image == null ? ClientSize : image.Size;
-            Bitmap cleared = new Bitmap(Math.Max(1, size.Width), Math.Max(1, size.Height));
+            if (image == null)
+            {
+                BackColor = color;
+                return;
+            }
+            Bitmap cleared = new Bitmap(image.Width, image.Height);
             using (Graphics g = Graphics.FromImage(cleared))
                 g.Clear(color);
             Show(cleared);

@@ -325,7 +325,7 @@ namespace CSharpTests
             Click("mnuOptionsZoomIncrease");
             Ui.Open(properties);
             Assert.Equal(205, image.ZoomValue);
-            Assert.Empty(zooms.Where(z => marked("mnuOptionsZoom" + z)));
+            Assert.DoesNotContain(zooms, z => marked("mnuOptionsZoom" + z));
             Click("mnuOptionsZoomDecrease");
             Assert.Equal(200, image.ZoomValue);
         }

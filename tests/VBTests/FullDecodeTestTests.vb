@@ -59,7 +59,11 @@ Public Class FullDecodeTestTests
                 Sub(form)
                     Dim imager As ImageControl = [Get](Of ImageControl)(form, "ctlImage")
                     [Get](Of RadioButton)(form, "btnIQ").Checked = True
-                    Assert.Equal(Color.LightBlue.ToArgb(), Shown(imager).GetPixel(0, 0).ToArgb())
+                    Assert.Equal(New Size(235, 88), imager.Size)
+                    Using seen As New Bitmap(imager.Width, imager.Height)
+                        imager.DrawToBitmap(seen, New Rectangle(Point.Empty, imager.Size))
+                        Assert.Equal(Color.LightBlue.ToArgb(), seen.GetPixel(imager.Width \ 2, imager.Height \ 2).ToArgb())
+                    End Using
                     Press(form, ScanKey)
                     Assert.Equal("IQ LABEL", [Get](Of TextBox)(form, "textBox1").Text)
                     Assert.Equal(New Size(120, 65), Shown(imager).Size)
