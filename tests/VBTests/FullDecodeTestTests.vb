@@ -68,13 +68,9 @@ Public Class FullDecodeTestTests
                     Assert.Equal("IQ LABEL", [Get](Of TextBox)(form, "textBox1").Text)
                     Assert.Equal(New Size(120, 65), Shown(imager).Size)
 
-                    Dim failure As String = Nothing
-                    Answer(Sub(box)
-                               failure = Message(box)
-                               box.Close()
-                           End Sub)
+                    Dim failure As String() = NextMessage()
                     Press(form, ScanKey)
-                    Assert.Equal("Unable to capture image from this barcode using the specified parameters", failure)
+                    Assert.Equal("Unable to capture image from this barcode using the specified parameters", failure(0))
                     [Get](Of RadioButton)(form, "btnDecoding").Checked = True
                     Assert.Equal(Color.LightBlue.ToArgb(), Shown(imager).GetPixel(0, 0).ToArgb())
                 End Sub)

@@ -21,13 +21,9 @@ Public Class IQImageSampleTests
     <Fact>
     Public Sub WithNoFrameConnectFailedIsShownAndTheWindowCloses()
         Environment.SetEnvironmentVariable("IMAGER_FRAME", "/nonexistent/frame.png")
-        Dim caption As String = Nothing
-        Answer(Sub(box)
-                   caption = box.Text
-                   box.Close()
-               End Sub)
+        Dim shown As String() = NextMessage()
         Form1.Main()
-        Assert.Equal("Connect failed", caption)
+        Assert.Equal("Connect failed", shown(1))
     End Sub
 
     <Fact>
@@ -49,13 +45,9 @@ Public Class IQImageSampleTests
                     ' A label of 11 characters, then no label: the text and the image stay.
                     imager.ClearImage(Color.White)
                     Press(form, ScanKey)
-                    Dim failure As String = Nothing
-                    Answer(Sub(box)
-                               failure = Message(box)
-                               box.Close()
-                           End Sub)
+                    Dim failure As String() = NextMessage()
                     Press(form, ScanKey)
-                    Assert.Equal("Unable to capture image from this barcode using the specified parameters", failure)
+                    Assert.Equal("Unable to capture image from this barcode using the specified parameters", failure(0))
                     Assert.Equal("742 Evergreen Terrace", text.Text)
                     Assert.Equal(Color.White.ToArgb(), Shown(imager).GetPixel(5, 5).ToArgb())
                 End Sub)

@@ -83,14 +83,10 @@ Public Class SymbologyTests
                     Assert.False(symbologies.listView1.Items(CInt(SymID.Code39)).Checked)
                     symbologies.Close()
 
-                    Dim caption As String = Nothing
-                    Answer(Sub(box)
-                               caption = box.Text
-                               box.Close()
-                           End Sub)
+                    Dim rejected As String() = NextMessage()
                     setup.udMinLength.Value = 30
                     Click(setup, "btnSet")
-                    Assert.Equal(Result.InvalidParameter.ToString(), caption)
+                    Assert.Equal(Result.InvalidParameter.ToString(), rejected(1))
                     Click(setup, "btnGet")
                     Assert.Equal(5D, setup.udMinLength.Value)
 
@@ -122,16 +118,10 @@ Public Class SymbologyTests
                     Assert.Equal(2, [Get](Of ComboBox)(setup, "cbFont").SelectedIndex)
                     Assert.Equal(values, fields.Select(Function(f) [Get](Of TextBox)(setup, f).Text).ToArray())
 
-                    Dim shown As String = Nothing, caption As String = Nothing
-                    Answer(Sub(box)
-                               shown = Message(box)
-                               caption = box.Text
-                               box.Close()
-                           End Sub)
+                    Dim rejected As String() = NextMessage()
                     Click(setup, "btnClear")
                     Click(setup, "btnSet")
-                    Assert.Equal(New DecodeException(Result.InvalidParameter).Message, shown)
-                    Assert.Equal(Result.InvalidParameter.ToString(), caption)
+                    Assert.Equal({New DecodeException(Result.InvalidParameter).Message, Result.InvalidParameter.ToString()}, rejected)
                 End Sub)
     End Sub
 End Class

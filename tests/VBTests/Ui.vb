@@ -115,6 +115,17 @@ Public Module Ui
         Return [Get](Of String)(box, "msgbox_text")
     End Function
 
+    ''' <summary>Closes the next message box shown; the array then holds its text and caption.</summary>
+    Public Function NextMessage() As String()
+        Dim seen(1) As String
+        Answer(Sub(box)
+                   seen(0) = Message(box)
+                   seen(1) = box.Text
+                   box.Close()
+               End Sub)
+        Return seen
+    End Function
+
     ''' <summary>Puts the labels in front of the scanner.</summary>
     Public Sub Labels(ParamArray lines As String())
         Dim file As String = Path.GetTempFileName()
