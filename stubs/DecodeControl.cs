@@ -89,6 +89,7 @@ namespace Honeywell.DataCollection.WinCE.Decoding
         /// <summary>The grey pixels of the last IQ capture, row by row; null after a plain scan.</summary>
         public byte[] IqImageData { get; private set; }
 
+        /// <summary>The stand-in's decoder needs no opening: it is ready from the start.</summary>
         public void Connect() { }
 
         public void EnableAimer(bool on) { aimer = on; }
