@@ -80,13 +80,13 @@ namespace Honeywell.DataCollection.WinCE.Imaging
         public int ScrollBarHorz
         {
             get { return scrollHorz; }
-            set { scrollHorz = Math.Max(0, Math.Min(value, Drawn().Width - Area.Width)); Invalidate(); }
+            set { scrollHorz = value; Changed(); }
         }
 
         public int ScrollBarVert
         {
             get { return scrollVert; }
-            set { scrollVert = Math.Max(0, Math.Min(value, Drawn().Height - Area.Height)); Invalidate(); }
+            set { scrollVert = value; Changed(); }
         }
 
         /// <summary>True shows the imager's frames as they come; false keeps the last one.</summary>
