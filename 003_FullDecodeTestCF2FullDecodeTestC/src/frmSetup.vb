@@ -82,6 +82,7 @@ Public Class frmSetup
                 bflags = Convert.ToBoolean(symConfig.flags And SymFlags.Enabled)
                 minLen = symConfig.minLength
                 maxLen = symConfig.maxLength
+                bReturnCC = Convert.ToBoolean(symConfig.flags And SymFlags.CCOn)
             Case SymID.Code39
                 symConfig = New SymbologyConfig(symIndex)
                 symConfig.ReadConfig(SetupType.Current)

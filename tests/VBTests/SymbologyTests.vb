@@ -94,6 +94,15 @@ Public Class SymbologyTests
                     Assert.Equal({1D, CDec(defaults.maxLength)}, {setup.udMinLength.Value, setup.udMaxLength.Value})
                     Assert.True(setup.chkEnabled.Checked)
                     Assert.False(setup.chkFullAscii.Checked)
+
+                    ' Code 11's ReturnCC box is stored in the CCOn bit, and read back from it.
+                    Open([Get](Of MenuItem)(setup, "menuItem1"))
+                    Click(setup, "menuItem12")
+                    setup.chkReturnCC.Checked = True
+                    Click(setup, "btnSet")
+                    Click(setup, "btnClear")
+                    Click(setup, "btnGet")
+                    Assert.True(setup.chkReturnCC.Checked)
                 End Sub)
     End Sub
 
