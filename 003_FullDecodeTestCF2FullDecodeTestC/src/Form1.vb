@@ -178,11 +178,12 @@ Partial Public Class Form1
         getSet.mMode = mode
         getSet.tType = type
         getSet.Text = title
-        ' The value fields are cleared only when the dialog last closed with OK, which starts
-        ' a new session. Inside a Get/Set loop the value written by the caller survives to the
-        ' next ShowDialog, so the dialog shows it. On first use DialogResult is not yet OK, so
-        ' nothing is cleared.
-        If getSet.DialogResult = System.Windows.Forms.DialogResult.OK Then
+        ' The value fields are cleared only when the dialog last closed with OK or its close
+        ' box (Cancel), which starts a new session. Inside a Get/Set loop the value written by
+        ' the caller survives to the next ShowDialog, so the dialog shows it. On first use
+        ' DialogResult is neither, so nothing is cleared.
+        If getSet.DialogResult = System.Windows.Forms.DialogResult.OK _
+            OrElse getSet.DialogResult = System.Windows.Forms.DialogResult.Cancel Then
             getSet.txtValue.Text = ""
             getSet.tbValue.Value = 0
         End If

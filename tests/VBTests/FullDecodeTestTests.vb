@@ -87,8 +87,9 @@ Public Class FullDecodeTestTests
                         Decoder(form).GetLastDecodeTime().ToString(), Decoder(form).GetEngineType(),
                         Decoder(form).GetErrorMessage(Result.NoDecode), Decoder(form).GetMaxMessageChars().ToString()}
                     For i As Integer = 0 To items.Length - 1
-                        Dim shown As String = Nothing, numberShown As Boolean, canSet As Boolean = True
+                        Dim opened As String = Nothing, shown As String = Nothing, numberShown As Boolean, canSet As Boolean = True
                         Answer(Sub(dialog)
+                                   opened = CType(dialog, frmGetSet).txtValue.Text
                                    CType(dialog, frmGetSet).tbValue.Value = CInt(Result.NoDecode)
                                    CType(dialog, frmGetSet).btnGet.PerformClick()
                                End Sub,
@@ -99,6 +100,8 @@ Public Class FullDecodeTestTests
                                    dialog.Close()
                                End Sub)
                         Click(form, items(i))
+                        ' Each item opens a new session: the last item's value, closed with the close box, is gone.
+                        Assert.Equal(If(i = 0, "--NONE--", ""), opened)
                         Assert.Equal(expected(i), shown)
                         ' Only Error Msg reads a number, the result code.
                         Assert.Equal(items(i) = "menuItem10", numberShown)
