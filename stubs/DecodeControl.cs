@@ -132,15 +132,19 @@ namespace Honeywell.DataCollection.WinCE.Decoding
             Decoded(label);
         }
 
+        /// <summary>The read completes once the messages waiting, the trigger key's among them, are handled.</summary>
         private void Decoded(string label)
         {
             DecodeResults results = new DecodeResults();
             results.rResult = label == null ? Result.NoDecode : Result.Success;
             results.pchMessage = label ?? "";
             results.binaryData = Encoding.UTF8.GetBytes(results.pchMessage);
-            Text = results.pchMessage;
-            if (DecodeEvent != null)
-                DecodeEvent(this, new DecodeBase.DecodeEventArgs(results));
+            BeginInvoke(new MethodInvoker(delegate
+            {
+                Text = results.pchMessage;
+                if (DecodeEvent != null)
+                    DecodeEvent(this, new DecodeBase.DecodeEventArgs(results));
+            }));
         }
 
         public void GetDecodeCenteringWindow(SetupType type, ref bool enabled, ref Rect window)

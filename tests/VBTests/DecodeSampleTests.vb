@@ -14,7 +14,9 @@ Public Class DecodeSampleTests
                     Press(form, Keys.A)
                     Assert.Equal("FIRST", text.Text)
                     Assert.Equal("FIRST", decoder.Text)
-                    Press(form, Keys.Space)
+                    ' A key typed into the text box: its character comes before the read completes.
+                    text.Focus()
+                    Press(text, Keys.X)
                     Assert.Equal("SECOND", text.Text)
 
                     Toggle([Get](Of CheckBox)(form, "checkBox2"))

@@ -70,17 +70,17 @@ Public Module Ui
     End Sub
 
     ''' <summary>Posts a key's messages to the window, as the keyboard does, and handles them.</summary>
-    Public Sub Press(form As Form, key As Keys, Optional release As Boolean = True)
-        Post(form, &H100, key)
-        If release Then Post(form, &H101, key)
+    Public Sub Press(window As Control, key As Keys, Optional release As Boolean = True)
+        Post(window, &H100, key)
+        If release Then Post(window, &H101, key)
     End Sub
 
-    Public Sub Post(form As Form, message As Integer, key As Keys)
+    Public Sub Post(window As Control, message As Integer, key As Keys)
         Dim xplat As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
         Dim postMessage As MethodInfo = xplat.GetMethods(BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).
             First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
         Dim msg As Object = [Enum].ToObject(postMessage.GetParameters()(1).ParameterType, message)
-        postMessage.Invoke(Nothing, New Object() {form.Handle, msg, New IntPtr(CInt(key)), IntPtr.Zero})
+        postMessage.Invoke(Nothing, New Object() {window.Handle, msg, New IntPtr(CInt(key)), IntPtr.Zero})
         Pump()
     End Sub
 
