@@ -49,7 +49,7 @@ namespace Honeywell.DataCollection.WinCE.Imaging
         public TriggerKeyEnum TriggerKey { get; set; }
         public bool TraceMode { get; set; }
         public bool Aimer { get; set; }
-        public bool Illumination { get; set; }
+        public bool Illumination { get; set; } = true;
         public bool Connected { get; private set; }
         public int ScrollBarHorzSmallChange { get { return 8; } }
         public int ScrollBarHorzLargeChange { get { return 64; } }
@@ -203,24 +203,25 @@ namespace Honeywell.DataCollection.WinCE.Imaging
 
         public void AverageImage()
         {
-            Neighbourhood(1, (c, min, max, mean) => mean);
+            Neighbourhood(1, (c, min, max, mean, median) => mean);
         }
 
+        /// <summary>MIN takes the lowest of the 3 x 3 square, MAX the highest, MEAN the middle one (the median).</summary>
         public void RankFilter(FilterRank rank)
         {
-            Neighbourhood(1, (c, min, max, mean) => rank == FilterRank.MIN ? min : rank == FilterRank.MAX ? max : mean);
+            Neighbourhood(1, (c, min, max, mean, median) => rank == FilterRank.MIN ? min : rank == FilterRank.MAX ? max : median);
         }
 
         /// <summary>Strength in tenths: each pixel moves away from its neighbours' mean.</summary>
         public void SharpenImage(int strength)
         {
-            Neighbourhood(1, (c, min, max, mean) => c + (c - mean) * strength / 10);
+            Neighbourhood(1, (c, min, max, mean, median) => c + (c - mean) * strength / 10);
         }
 
         /// <summary>Evens out the lighting: each pixel is scaled against the brightest near it.</summary>
         public void ApplyInfinityFilter()
         {
-            Neighbourhood(7, (c, min, max, mean) => c * 255 / Math.Max(max, 1));
+            Neighbourhood(7, (c, min, max, mean, median) => c * 255 / Math.Max(max, 1));
         }
 
         /// <summary>50 leaves the image as it is; each step above or below adds or takes 5.1 levels.</summary>
@@ -361,6 +362,13 @@ namespace Honeywell.DataCollection.WinCE.Imaging
         public void OverlayWithTimeDate(ImgAlignment alignment, int size, RasterOp op)
         {
             OverlayWithBuffer(DateTime.Now.ToString(), alignment, size, op);
+        }
+
+        /// <summary>The arrow keys reach the form's KeyDown, which scrolls the picture with them.</summary>
+        protected override bool IsInputKey(Keys keyData)
+        {
+            Keys key = keyData & Keys.KeyCode;
+            return key == Keys.Left || key == Keys.Right || key == Keys.Up || key == Keys.Down || base.IsInputKey(keyData);
         }
 
         protected override void OnPaint(PaintEventArgs e)
@@ -518,13 +526,14 @@ namespace Honeywell.DataCollection.WinCE.Imaging
             Show(FromPixels(pixels, width, height));
         }
 
-        /// <summary>Gives each channel a value from (itself, min, max, mean) of the square around it.</summary>
-        private void Neighbourhood(int radius, Func<int, int, int, int, int> pick)
+        /// <summary>Gives each channel a value from (itself, min, max, mean, median) of the square around it.</summary>
+        private void Neighbourhood(int radius, Func<int, int, int, int, int, int> pick)
         {
             int width, height;
             int[] pixels = Pixels(out width, out height);
             int[] result = new int[pixels.Length];
             int[] channel = new int[3];
+            int[] near = new int[(2 * radius + 1) * (2 * radius + 1)];
             for (int y = 0; y < height; y++)
                 for (int x = 0; x < width; x++)
                 {
@@ -538,9 +547,10 @@ namespace Honeywell.DataCollection.WinCE.Imaging
                                 min = Math.Min(min, v);
                                 max = Math.Max(max, v);
                                 sum += v;
-                                count++;
+                                near[count++] = v;
                             }
-                        channel[c] = pick(pixels[y * width + x] >> shift & 255, min, max, sum / count);
+                        Array.Sort(near, 0, count);
+                        channel[c] = pick(pixels[y * width + x] >> shift & 255, min, max, sum / count, near[count / 2]);
                     }
                     result[y * width + x] = Argb(channel[0], channel[1], channel[2]);
                 }

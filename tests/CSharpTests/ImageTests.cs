@@ -223,7 +223,9 @@ namespace CSharpTests
             Assert.True(After("mnuEditFilterInfinity").Mean > before.Mean);
             Assert.True(After("mnuEditFilterMin").Mean < before.Mean);
             Assert.True(After("mnuEditFilterMax").Mean > before.Mean);
-            Assert.True(After("mnuEditFilterMedian").Variance < before.Variance);
+            Shot median = After("mnuEditFilterMedian");
+            Assert.True(median.Variance < before.Variance);
+            Assert.Equal(before.At(5, 39), median.At(5, 40));
             Shot stretched = After("mnuEditHistogramStretch");
             Assert.Equal(new[] { 0, 255 }, new[] { stretched.Grey.Min(), stretched.Grey.Max() });
             Assert.Equal(before.Grey.Select(g => 255 - g), After("mnuEditInvert").Grey);
@@ -275,6 +277,10 @@ namespace CSharpTests
             Assert.Equal(image.ScrollBarVertLargeChange, image.ScrollBarVert);
             Key(Keys.Up);
             Assert.Equal(image.ScrollBarVertLargeChange - image.ScrollBarVertSmallChange, image.ScrollBarVert);
+            // The arrows reach KeyDown from the keyboard too, through the focused picture.
+            image.Focus();
+            Ui.Press(image, Keys.Down);
+            Assert.Equal(image.ScrollBarVertLargeChange, image.ScrollBarVert);
         }
 
         [Fact]
@@ -283,6 +289,7 @@ namespace CSharpTests
             Start();
             MenuItem properties = Ui.Get<MenuItem>(form, "mnuOptions");
             Func<string, bool> marked = item => Ui.Get<MenuItem>(form, item).Checked;
+            Assert.True(image.Illumination && marked("mnuOptionsIllumination"));
             Click("mnuOptionsAimer");
             Click("mnuOptionsIllumination");
             Click("mnuOptionsTrace");

@@ -73,6 +73,14 @@ namespace CSharpTests
             timer.Start();
         }
 
+        /// <summary>A key pressed in the window, as the message loop takes it: dialog keys first.</summary>
+        public static void Press(Control window, Keys key)
+        {
+            System.Windows.Forms.Message down = System.Windows.Forms.Message.Create(window.Handle, 0x100, new IntPtr((int)key), IntPtr.Zero);
+            if (window.PreProcessControlMessage(ref down) != PreProcessControlState.MessageProcessed)
+                Call(window, "WndProc", down);
+        }
+
         /// <summary>The text of a message box.</summary>
         public static string Message(Form box)
         {
