@@ -209,7 +209,7 @@ namespace Honeywell.DataCollection.WinCE.Imaging
         /// <summary>MIN takes the lowest of the 3 x 3 square, MAX the highest, MEAN the middle one (the median).</summary>
         public void RankFilter(FilterRank rank)
         {
-            Neighbourhood(1, (c, min, max, mean, median) => rank == FilterRank.MIN ? min : rank == FilterRank.MAX ? max : median);
+            Neighbourhood(1, (c, min, max, mean, median) => rank == FilterRank.MIN ? min : rank == FilterRank.MAX ? max : median());
         }
 
         /// <summary>Strength in tenths: each pixel moves away from its neighbours' mean.</summary>
@@ -526,20 +526,30 @@ namespace Honeywell.DataCollection.WinCE.Imaging
             Show(FromPixels(pixels, width, height));
         }
 
-        /// <summary>Gives each channel a value from (itself, min, max, mean, median) of the square around it.</summary>
-        private void Neighbourhood(int radius, Func<int, int, int, int, int, int> pick)
+        /// <summary>
+        /// Gives each channel a value from (itself, min, max, mean, median) of the square around it;
+        /// the median is sorted out only when asked for.
+        /// </summary>
+        private void Neighbourhood(int radius, Func<int, int, int, int, Func<int>, int> pick)
         {
             int width, height;
             int[] pixels = Pixels(out width, out height);
             int[] result = new int[pixels.Length];
             int[] channel = new int[3];
             int[] near = new int[(2 * radius + 1) * (2 * radius + 1)];
+            int count = 0;
+            Func<int> median = () =>
+            {
+                Array.Sort(near, 0, count);
+                return near[count / 2];
+            };
             for (int y = 0; y < height; y++)
                 for (int x = 0; x < width; x++)
                 {
                     for (int c = 0; c < 3; c++)
                     {
-                        int shift = 16 - 8 * c, min = 255, max = 0, sum = 0, count = 0;
+                        int shift = 16 - 8 * c, min = 255, max = 0, sum = 0;
+                        count = 0;
                         for (int ny = Math.Max(0, y - radius); ny <= Math.Min(height - 1, y + radius); ny++)
                             for (int nx = Math.Max(0, x - radius); nx <= Math.Min(width - 1, x + radius); nx++)
                             {
@@ -549,8 +559,7 @@ namespace Honeywell.DataCollection.WinCE.Imaging
                                 sum += v;
                                 near[count++] = v;
                             }
-                        Array.Sort(near, 0, count);
-                        channel[c] = pick(pixels[y * width + x] >> shift & 255, min, max, sum / count, near[count / 2]);
+                        channel[c] = pick(pixels[y * width + x] >> shift & 255, min, max, sum / count, median);
                     }
                     result[y * width + x] = Argb(channel[0], channel[1], channel[2]);
                 }
