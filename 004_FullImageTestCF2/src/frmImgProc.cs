@@ -370,7 +370,9 @@ namespace FullImageTest_CF2
 
         private void mnuFileSave_Click(object sender, System.EventArgs e)
         {
-            saveFileDialog1.ShowDialog();
+            // Cancel writes nothing: the dialog still holds the last name and type chosen.
+            if (saveFileDialog1.ShowDialog() != DialogResult.OK)
+                return;
 
             if (saveFileDialog1.FileName.IndexOf(".") != 0)
             {
@@ -406,7 +408,9 @@ namespace FullImageTest_CF2
 
         private void mnuFileOpen_Click(object sender, System.EventArgs e)
         {
-            openFileDialog1.ShowDialog();
+            // Cancel keeps the image shown: the dialog still holds the last file chosen.
+            if (openFileDialog1.ShowDialog() != DialogResult.OK)
+                return;
             try
             {
                 // The format comes from a case-sensitive substring test on the name, tried in the

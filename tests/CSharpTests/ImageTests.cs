@@ -173,23 +173,35 @@ namespace CSharpTests
             OpenFileDialog open = Ui.Get<OpenFileDialog>(form, "openFileDialog1");
             var formats = new[] { System.Drawing.Imaging.ImageFormat.Bmp, System.Drawing.Imaging.ImageFormat.Jpeg, System.Drawing.Imaging.ImageFormat.Png };
             string[] names = { "saved.bmp", "saved.jpg", "saved.png" };
+            Action<Form> accept = dialog => ((Button)dialog.AcceptButton).PerformClick();
             for (int i = 0; i < 3; i++)
             {
                 save.FileName = Path.Combine(dir, names[i]);
                 save.FilterIndex = i + 2;
-                Ui.Answer(dialog => dialog.Close());
+                Ui.Answer(accept);
                 Click("mnuFileSave");
                 using (Image saved = Image.FromFile(save.FileName))
                     Assert.Equal(formats[i], saved.RawFormat);
 
                 Click("mnuEditClear");
                 open.FileName = save.FileName;
-                Ui.Answer(dialog => dialog.Close());
+                Ui.Answer(accept);
                 Click("mnuFileOpen");
                 Shot opened = Shoot();
                 Assert.Equal(64, opened.Width);
                 Assert.InRange(opened.At(44, 12), 0, 40);
             }
+
+            // Cancel writes no file and opens none, though the dialogs still hold the last ones.
+            byte[] kept = File.ReadAllBytes(save.FileName);
+            Click("mnuEditInvert");
+            Shot inverted = Shoot();
+            Ui.Answer(dialog => dialog.Close());
+            Click("mnuFileSave");
+            Assert.Equal(kept, File.ReadAllBytes(save.FileName));
+            Ui.Answer(dialog => dialog.Close());
+            Click("mnuFileOpen");
+            Assert.Equal(inverted.Grey, Shoot().Grey);
         }
 
         [Fact]
