@@ -73,7 +73,7 @@ namespace FullImageTest_CF2
         private System.Windows.Forms.MenuItem mnuEditScale;
         private System.Windows.Forms.MenuItem mnuEditScale25;
         private System.Windows.Forms.MenuItem mnuEditScale50;
-        private System.Windows.Forms.MenuItem mnuEditScale200;
+        private System.Windows.Forms.MenuItem mnuEditScale100;
         private System.Windows.Forms.MenuItem mnuOptionsZoom;
         private System.Windows.Forms.MenuItem mnuEditCrop;
         private System.Windows.Forms.MenuItem mnuEditUndo;
@@ -1029,7 +1029,7 @@ namespace FullImageTest_CF2
             this.mnuEditScale = new System.Windows.Forms.MenuItem();
             this.mnuEditScale25 = new System.Windows.Forms.MenuItem();
             this.mnuEditScale50 = new System.Windows.Forms.MenuItem();
-            this.mnuEditScale200 = new System.Windows.Forms.MenuItem();
+            this.mnuEditScale100 = new System.Windows.Forms.MenuItem();
             this.mnuEditSharpen = new System.Windows.Forms.MenuItem();
             this.mnuEditSharpenLess = new System.Windows.Forms.MenuItem();
             this.mnuEditSharpenNormal = new System.Windows.Forms.MenuItem();
@@ -1310,7 +1310,7 @@ namespace FullImageTest_CF2
             // 
             this.mnuEditScale.MenuItems.Add(this.mnuEditScale25);
             this.mnuEditScale.MenuItems.Add(this.mnuEditScale50);
-            this.mnuEditScale.MenuItems.Add(this.mnuEditScale200);
+            this.mnuEditScale.MenuItems.Add(this.mnuEditScale100);
             this.mnuEditScale.Text = "Scale";
             // 
             // mnuEditScale25
@@ -1323,10 +1323,10 @@ namespace FullImageTest_CF2
             this.mnuEditScale50.Text = "50";
             this.mnuEditScale50.Click += new System.EventHandler(this.mnuEditScale50_Click);
             // 
-            // mnuEditScale200
+            // mnuEditScale100
             // 
-            this.mnuEditScale200.Text = "100";
-            this.mnuEditScale200.Click += new System.EventHandler(this.mnuEditScale100_Click);
+            this.mnuEditScale100.Text = "100";
+            this.mnuEditScale100.Click += new System.EventHandler(this.mnuEditScale100_Click);
             // 
             // mnuEditSharpen
             // 

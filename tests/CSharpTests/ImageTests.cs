@@ -253,7 +253,7 @@ namespace CSharpTests
             Assert.Equal(20, After("mnuEditReflectMirror").At(63 - 44, 12));
             Assert.Equal(16, After("mnuEditScale25").Width);
             Assert.Equal(32, After("mnuEditScale50").Width);
-            Assert.Equal(64, After("mnuEditScale200").Width);
+            Assert.Equal(64, After("mnuEditScale100").Width);
             double less = After("mnuEditSharpenLess").Variance, normal = After("mnuEditSharpenNormal").Variance;
             Assert.True(before.Variance < less && less < normal && normal < After("mnuEditSharpenMore").Variance);
             Assert.Equal(before.Grey.Select(g => g < 128 ? 0 : 255), After("mnuEditThreshold").Grey);
