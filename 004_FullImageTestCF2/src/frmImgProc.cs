@@ -213,7 +213,7 @@ namespace FullImageTest_CF2
                     // This combined key code starts live capture. The tick count is taken only
                     // while capture is off, so a held key that repeats KeyDown does not push the
                     // start time forward.
-                    case (Keys)(Keys.A | Keys.F17):
+                    case Keys.A | Keys.F17:
                         if (!ctlImage.EnableCapture)
                         {
                             ctlImage.EnableCapture = true;
@@ -301,7 +301,7 @@ namespace FullImageTest_CF2
                 // leaves EnableCapture true. The next press then skips the tick reset in KeyDown,
                 // so its release finds more than 500 ms gone and stops capture. A tap therefore
                 // turns live capture on, and the following press turns it off.
-                case (Keys)(Keys.A | Keys.F17):
+                case Keys.A | Keys.F17:
                     // Environment.TickCount wraps to a negative value after about 24.8 days.
                     // Unchecked int subtraction still gives the right interval across the wrap.
                     if (Environment.TickCount - this.keyDownTickCount > 500)
@@ -899,7 +899,7 @@ namespace FullImageTest_CF2
         {
             // Widths are 0, 1 and 2. The three check marks are set by hand so exactly one stays
             // checked.
-            ctlImage.BorderWidth = (uint)0;
+            ctlImage.BorderWidth = 0;
             mnuOptionsBorderNone.Checked = true;
             mnuOptionsBorderSingle.Checked = false;
             mnuOptionsBorder3D.Checked = false;
@@ -907,7 +907,7 @@ namespace FullImageTest_CF2
 
         private void mnuOptionsBorderSingle_Click(object sender, System.EventArgs e)
         {
-            ctlImage.BorderWidth = (uint)1;
+            ctlImage.BorderWidth = 1;
             mnuOptionsBorderNone.Checked = false;
             mnuOptionsBorderSingle.Checked = true;
             mnuOptionsBorder3D.Checked = false;
@@ -915,7 +915,7 @@ namespace FullImageTest_CF2
 
         private void mnuOptionsBorder3D_Click(object sender, System.EventArgs e)
         {
-            ctlImage.BorderWidth = (uint)2;
+            ctlImage.BorderWidth = 2;
             mnuOptionsBorderNone.Checked = false;
             mnuOptionsBorderSingle.Checked = false;
             mnuOptionsBorder3D.Checked = true;
