@@ -26,7 +26,7 @@ Public Class Form1
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        imageControl1.SizeMode = CType(3, Honeywell.DataCollection.Imaging.SizeModeEnum)
+        imageControl1.SizeMode = Honeywell.DataCollection.Imaging.SizeModeEnum.AUTO_SIZE
     End Sub 'New
 
     Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown

@@ -364,9 +364,9 @@ Partial Class Form1
         Me.ctlImage.Location = New System.Drawing.Point(3, 75)
         Me.ctlImage.Name = "ctlImage"
         Me.ctlImage.Profile = "Normal"
-        Me.ctlImage.ScrollBars = CType(1, Honeywell.DataCollection.Imaging.ScrollBarsEnum)
+        Me.ctlImage.ScrollBars = Honeywell.DataCollection.Imaging.ScrollBarsEnum.AUTO
         Me.ctlImage.Size = New System.Drawing.Size(235, 88)
-        Me.ctlImage.SizeMode = CType(0, Honeywell.DataCollection.Imaging.SizeModeEnum)
+        Me.ctlImage.SizeMode = Honeywell.DataCollection.Imaging.SizeModeEnum.NORMAL
         Me.ctlImage.TabIndex = 9
         Me.ctlImage.Text = "imageControl1"
         Me.ctlImage.TraceMode = False
@@ -399,7 +399,7 @@ Partial Class Form1
         Me.ctlDecode.TabStop = False
         Me.ctlDecode.Text = "decodeControl1"
         Me.ctlDecode.TraceMode = False
-        Me.ctlDecode.TriggerKey = CType(193, Honeywell.DataCollection.WinCE.Decoding.TriggerKeyEnum)
+        Me.ctlDecode.TriggerKey = Honeywell.DataCollection.WinCE.Decoding.TriggerKeyEnum.TK_ONSCAN
         Me.ctlDecode.VideoReverse = False
         Me.ctlDecode.VirtualKeyMode = False
         Me.ctlDecode.VirtualKeyTerm = Honeywell.DataCollection.Decoding.VirtualKeyTermEnum.NONE

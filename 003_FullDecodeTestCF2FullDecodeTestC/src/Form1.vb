@@ -100,12 +100,12 @@ Partial Public Class Form1
         Me.menuItem25.Checked = Me.ctlDecode.VirtualKeyMode
         ' AudioMode is a bit set: bit 1 drives menuItem27 and bit 2 drives menuItem28. With
         ' the designer value 3, both items start checked.
-        Me.menuItem27.Checked = CType(CType(Me.ctlDecode.AudioMode, Integer) And 1, Boolean)
-        Me.menuItem28.Checked = CType(CType(Me.ctlDecode.AudioMode, Integer) And 2, Boolean)
+        Me.menuItem27.Checked = CType(Me.ctlDecode.AudioMode And AudioDevice.Beeper, Boolean)
+        Me.menuItem28.Checked = CType(Me.ctlDecode.AudioMode And AudioDevice.Alternate, Boolean)
         ' These codes must match the values written in menuItem29_Click to menuItem31_Click.
         ' Any other value matches no case, and no item is checked.
         Select Case Me.ctlDecode.TriggerKey
-            Case 193 ' =SCAN
+            Case TriggerKeyEnum.TK_ONSCAN
                 menuItem29.Checked = True
                 menuItem30.Checked = False
                 menuItem31.Checked = False
@@ -487,9 +487,9 @@ Partial Public Class Form1
         ' Clear the bit first and then set it only if checked, so the other bit is never
         ' touched. With AudioMode 3, unchecking gives 3 And Not 1 = 2, and checking again
         ' gives 2 Or 1 = 3.
-        ctlDecode.AudioMode = ctlDecode.AudioMode And Not (CType(1, Honeywell.DataCollection.Decoding.AudioDevice))
+        ctlDecode.AudioMode = ctlDecode.AudioMode And Not Honeywell.DataCollection.Decoding.AudioDevice.Beeper
         If Me.menuItem27.Checked = True Then
-            ctlDecode.AudioMode = ctlDecode.AudioMode Or CType(1, Honeywell.DataCollection.Decoding.AudioDevice)
+            ctlDecode.AudioMode = ctlDecode.AudioMode Or Honeywell.DataCollection.Decoding.AudioDevice.Beeper
         End If
     End Sub
 
@@ -498,15 +498,15 @@ Partial Public Class Form1
         ' test AudioMode front speaker on
         Me.menuItem28.Checked = Not (Me.menuItem28.Checked)
         ' Same clear-then-set on bit 2. With AudioMode 3, unchecking gives 3 And Not 2 = 1.
-        ctlDecode.AudioMode = ctlDecode.AudioMode And Not (CType(2, Honeywell.DataCollection.Decoding.AudioDevice))
+        ctlDecode.AudioMode = ctlDecode.AudioMode And Not Honeywell.DataCollection.Decoding.AudioDevice.Alternate
         If Me.menuItem28.Checked = True Then
-            ctlDecode.AudioMode = ctlDecode.AudioMode Or CType(2, Honeywell.DataCollection.Decoding.AudioDevice)
+            ctlDecode.AudioMode = ctlDecode.AudioMode Or Honeywell.DataCollection.Decoding.AudioDevice.Alternate
         End If
     End Sub
 
     Private Sub menuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem29.Click
         ' test TriggerKeyAsKeyDown scan
-        ctlDecode.TriggerKey = CType(193, Honeywell.DataCollection.WinCE.Decoding.TriggerKeyEnum)
+        ctlDecode.TriggerKey = Honeywell.DataCollection.WinCE.Decoding.TriggerKeyEnum.TK_ONSCAN
         menuItem29.Checked = True
         menuItem30.Checked = False
         menuItem31.Checked = False
@@ -649,10 +649,10 @@ Partial Public Class Form1
         ' set up image control
         If btnIQ.Checked = True Then
             ' The image mode and the decode mode use different SizeMode values. Until the
-            ' first switch, the designer value 0 stays in effect.
-            ctlImage.SizeMode = CType(3, Honeywell.DataCollection.Imaging.SizeModeEnum)
+            ' first switch, the designer's NORMAL stays in effect.
+            ctlImage.SizeMode = Honeywell.DataCollection.Imaging.SizeModeEnum.AUTO_SIZE
         Else
-            ctlImage.SizeMode = CType(1, Honeywell.DataCollection.Imaging.SizeModeEnum)
+            ctlImage.SizeMode = Honeywell.DataCollection.Imaging.SizeModeEnum.CENTER_IMAGE
         End If
     End Sub
 
