@@ -90,8 +90,8 @@ namespace TaskBarExample
             this.Text = "Show / Hide Taskbar";
             this.WindowState = System.Windows.Forms.FormWindowState.Maximized;
 
-            this.Paint += new System.Windows.Forms.PaintEventHandler(this.Form1_Paint);
-            this.Closing += new System.ComponentModel.CancelEventHandler(Form1_Closing);
+            this.Paint += new System.Windows.Forms.PaintEventHandler(this.frmTaskBar_Paint);
+            this.Closing += new System.ComponentModel.CancelEventHandler(frmTaskBar_Closing);
             this.ResumeLayout(false);
         }
         #endregion
@@ -115,7 +115,7 @@ namespace TaskBarExample
         /// Errors are shown in a message box, so a failed release does not stop the window from
         /// closing.
         /// </summary>
-        private void Form1_Closing(object sender, System.ComponentModel.CancelEventArgs e)
+        private void frmTaskBar_Closing(object sender, System.ComponentModel.CancelEventArgs e)
         {
             try
             {
@@ -132,12 +132,12 @@ namespace TaskBarExample
         /// Hides on the first paint, when the window handle exists; later repaints must not undo a
         /// Show click.
         /// </summary>
-        private void Form1_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
+        private void frmTaskBar_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
         {
             try
             {
                 // Release hook so paint event is not duplicated
-                this.Paint -= new System.Windows.Forms.PaintEventHandler(this.Form1_Paint);
+                this.Paint -= new System.Windows.Forms.PaintEventHandler(this.frmTaskBar_Paint);
 
                 // Hide taskbar
                 this.oTaskBar.SetApplicationState(this.Handle, TaskBar.WindowZOrder.HWND_TOPMOST, 240, 320);

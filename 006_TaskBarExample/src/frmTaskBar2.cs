@@ -46,7 +46,7 @@ namespace TaskBarExample
 		/// If TaskBar creation failed, oTaskBar is null here; the exception is shown and closing
 		/// goes on.
 		/// </summary>
-		private void Form1_Closing(object sender, System.ComponentModel.CancelEventArgs e)
+		private void frmTaskBar2_Closing(object sender, System.ComponentModel.CancelEventArgs e)
 		{
 			try
 			{
@@ -202,7 +202,7 @@ namespace TaskBarExample
 			this.Name = "frmTaskBar2";
 			this.Text = "Show / Hide Taskbar";
 			this.WindowState = System.Windows.Forms.FormWindowState.Maximized;
-			this.Closing += new System.ComponentModel.CancelEventHandler(this.Form1_Closing);
+			this.Closing += new System.ComponentModel.CancelEventHandler(this.frmTaskBar2_Closing);
 			this.Load += new System.EventHandler(this.frmTaskBar2_Load);
 			this.ResumeLayout(false);
 
