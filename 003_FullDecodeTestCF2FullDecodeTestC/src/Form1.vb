@@ -404,7 +404,6 @@ Partial Public Class Form1
     ' HEL-486
     Private Sub menuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem14.Click
         ' test VideoReverse
-        Dim bResult As Boolean = ctlDecode.VideoReverse
         menuItem14.Checked = Not (menuItem14.Checked)
         ctlDecode.VideoReverse = menuItem14.Checked
     End Sub
