@@ -173,7 +173,9 @@ namespace CSharpTests
             OpenFileDialog open = Ui.Get<OpenFileDialog>(form, "openFileDialog1");
             var formats = new[] { System.Drawing.Imaging.ImageFormat.Bmp, System.Drawing.Imaging.ImageFormat.Jpeg, System.Drawing.Imaging.ImageFormat.Png };
             string[] names = { "saved.bmp", "saved.jpg", "saved.png" };
-            Action<Form> accept = dialog => ((Button)dialog.AcceptButton).PerformClick();
+            // Mono's file dialog lists its folder on another thread; it is answered once that is done.
+            Action<Form> accept = dialog => { Ui.Pump(500); ((Button)dialog.AcceptButton).PerformClick(); };
+            Action<Form> cancel = dialog => { Ui.Pump(500); dialog.Close(); };
             for (int i = 0; i < 3; i++)
             {
                 save.FileName = Path.Combine(dir, names[i]);
@@ -196,10 +198,10 @@ namespace CSharpTests
             byte[] kept = File.ReadAllBytes(save.FileName);
             Click("mnuEditInvert");
             Shot inverted = Shoot();
-            Ui.Answer(dialog => dialog.Close());
+            Ui.Answer(cancel);
             Click("mnuFileSave");
             Assert.Equal(kept, File.ReadAllBytes(save.FileName));
-            Ui.Answer(dialog => dialog.Close());
+            Ui.Answer(cancel);
             Click("mnuFileOpen");
             Assert.Equal(inverted.Grey, Shoot().Grey);
         }
